@@ -1,0 +1,3 @@
+Public Class Test
+
+End Class
