@@ -32,7 +32,7 @@ Public Class MainForm2
 #Region "Log to file"
     Private Sub LogToFile(ByRef xmlstring As String)
         If DebugStoreLog > 0 Then
-            Dim logfilepath As String = System.Windows.Forms.Application.StartupPath & "\log.txt "
+            Dim logfilepath As String = System.Windows.Forms.Application.StartupPath & "\log.txt"
             Try
                 If Not String.IsNullOrEmpty(xmlstring) Then
                     My.Computer.FileSystem.WriteAllText(logfilepath, xmlstring, True)
@@ -55,7 +55,7 @@ Public Class MainForm2
             Try
                 If (command.Count > 0) And (Not String.IsNullOrEmpty(command(0))) Then ' if command is not nothing
                     Dim MainEXEPathStuff = command(0) ' get path to applciation being updated
-                    Dim MainEXEPathStuff2 = MainEXEPathStuff.Split("\").ToList
+                    Dim MainEXEPathStuff2 = MainEXEPathStuff.Split("\"c, "/"c).ToList
                     MainEXE = MainEXEPathStuff2.Last
                     MainEXEPathStuff2.RemoveAt(MainEXEPathStuff2.Count - 1)
                     MainAppstartPath = Join(MainEXEPathStuff2.ToArray, "\") ' get path to mainexe and set to MainAppstartPath
@@ -68,7 +68,7 @@ Public Class MainForm2
                     ' if no command set to default directory under current folder 
                     If RunMode = "FromDir" Then
                         ' get last directory
-                        Dim appstarthunk = Application.StartupPath.ToString.Split("\").ToList
+                        Dim appstarthunk = Application.StartupPath.ToString.Split("\"c, "/"c).ToList
                         appstarthunk.Remove(appstarthunk.Last)
                         MainAppstartPath = String.Join("\", appstarthunk.ToArray) ' get path to mainexe and set to MainAppstartPath
                     End If
@@ -330,7 +330,7 @@ Public Class MainForm2
         End If
         'Enumerate all files and copy them to the new folder
         For Each file As System.IO.FileInfo In files
-            Dim filename = file.FullName.Split("\").Last
+            Dim filename = file.Name
             If Not fileExclusions Is Nothing Then
                 If fileExclusions.Contains(filename) Then
                     Continue For
@@ -345,7 +345,7 @@ Public Class MainForm2
         If Not folders Is Nothing Then
             'Enumerate each directory in the folder and recursively call this function to allow for subfolders.
             For Each folder As System.IO.DirectoryInfo In folders
-                Dim foldername = folder.FullName.Split("\").Last
+                Dim foldername = folder.Name
                 If Not fileExclusions Is Nothing Then
                     If fileExclusions.Contains(foldername) Then
                         Continue For
@@ -477,7 +477,7 @@ Public Class MainForm2
     End Sub
     Private Sub OpenAppNow()
         Dim commandline = Application.ExecutablePath & "|" & RemotePath & "|" & Command()
-        Process.Start(MainAppstartPath & "\" & MainEXE, commandline)
+        Process.Start((MainAppstartPath & "\" & MainEXE).Replace("\", Path.DirectorySeparatorChar), commandline)
         MEClose()
     End Sub
 
