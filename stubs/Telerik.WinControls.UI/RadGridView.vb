@@ -29,8 +29,6 @@ Namespace Telerik.WinControls.UI
 
         Public Sub New()
             MasterTemplate = New MasterGridViewTemplate(Me)
-            Me.ReadOnly = True
-            RowHeadersVisible = False
         End Sub
     End Class
 
