@@ -219,6 +219,11 @@ Public Class MainForm2
     'this is called when the file download has finished
     Private Sub OnDownloadComplete(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs)
 
+        If e.Error IsNot Nothing Or e.Cancelled Then 'Download was unsuccessful cancel update
+            UpdateProgress(-1, 0, "", " ", "Download FAILED")
+            UpdateProgress(100, 0, "Update canceled", " ", "Update canceled")
+            Exit Sub
+        End If
         UpdateProgress(25, 40, "", "Extracting", "Extracting Updates...")
 
         UnZip("package.zip", Application.StartupPath & "\")

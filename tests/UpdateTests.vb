@@ -25,13 +25,13 @@ Public Class UpdateTests
         Return "/input=" & App & "/Micropay2012.exe|" & Served & "|" & currentVersion & "|3.0.0.2"
     End Function
 
-    ' Starts the updater as the main application does and waits for it to close; ends it after the
-    ' given time. True when it closed by itself.
-    Private Function RunUpdater(ByVal arguments As String, Optional ByVal seconds As Integer = 60) As Boolean
+    ' Starts the updater as the main application does, against the server on the given port, and waits
+    ' for it to close; ends it after the given time. True when it closed by itself.
+    Private Function RunUpdater(ByVal arguments As String, Optional ByVal seconds As Integer = 60, Optional ByVal port As Integer = 8731) As Boolean
         Dim info As New ProcessStartInfo("mono", """" & Updater & """ " & arguments)
         info.UseShellExecute = False
         info.EnvironmentVariables("MONO_IOMAP") = "all"
-        info.EnvironmentVariables("http_proxy") = "http://127.0.0.1:8731"
+        info.EnvironmentVariables("http_proxy") = "http://127.0.0.1:" & port
         Using p = Process.Start(info)
             If p.WaitForExit(seconds * 1000) Then Return True
             p.Kill()
@@ -83,6 +83,15 @@ Public Class UpdateTests
         LayOut("MicroHR")
         Assert.False(RunUpdater("""" & Input("3.0.0.2") & """", 10))
         Assert.Contains("CurrentVersion: 3.0.0.2", Text("LorvoLia", "log.txt"))
+        Assert.Equal("old", Text("readme.txt"))
+        Assert.False(Directory.Exists(Path.Combine(App, "Backups")))
+        Assert.False(File.Exists(Path.Combine(App, "started.txt")))
+    End Sub
+
+    <Fact>
+    Public Sub FailedDownloadChangesNothing()
+        LayOut("Micropay")
+        Assert.False(RunUpdater("""" & Input("3.0.0.1") & """", 10, 8732))
         Assert.Equal("old", Text("readme.txt"))
         Assert.False(Directory.Exists(Path.Combine(App, "Backups")))
         Assert.False(File.Exists(Path.Combine(App, "started.txt")))
