@@ -69,7 +69,7 @@ Public Class MainForm2
                     If RunMode = "FromDir" Then
                         ' get last directory
                         Dim appstarthunk = Application.StartupPath.ToString.Split("\"c, "/"c).ToList
-                        appstarthunk.Remove(appstarthunk.Last)
+                        appstarthunk.RemoveAt(appstarthunk.Count - 1)
                         MainAppstartPath = String.Join("\", appstarthunk.ToArray) ' get path to mainexe and set to MainAppstartPath
                     End If
                 End If
