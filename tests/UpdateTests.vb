@@ -105,6 +105,7 @@ Public Class UpdateTests
         Assert.True(RunUpdater("""" & Input("3.0.0.1") & """"))
         Assert.Equal("old", Text("readme.txt"))
         Assert.Equal("old", Text("docs"))
+        Assert.NotNull(Started())
     End Sub
 
     <Fact>
@@ -116,6 +117,7 @@ Public Class UpdateTests
         Assert.True(RunUpdater("""" & Input("3.0.0.1") & """"))
         Dim backup = Assert.Single(Directory.GetDirectories(Path.Combine(App, "Backups")))
         Assert.Equal("old", File.ReadAllText(Path.Combine(backup, "readme.txt")))
+        Assert.NotNull(Started())
     End Sub
 
     <Fact>
