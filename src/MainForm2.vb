@@ -68,7 +68,7 @@ Public Class MainForm2
                     ' if no command set to default directory under current folder 
                     If RunMode = "FromDir" Then
                         ' get last directory
-                        Dim appstarthunk = Application.StartupPath.ToString.Split("\"c, "/"c).ToList
+                        Dim appstarthunk = Application.StartupPath.Split("\"c, "/"c).ToList
                         appstarthunk.RemoveAt(appstarthunk.Count - 1)
                         MainAppstartPath = String.Join("\", appstarthunk.ToArray) ' get path to mainexe and set to MainAppstartPath
                     End If
@@ -136,7 +136,7 @@ Public Class MainForm2
     End Sub
     ReadOnly Property AssemblyVersion() As String
         Get
-            Return Application.ProductVersion.ToString
+            Return Application.ProductVersion
         End Get
     End Property
     Private Function ParseCommandLineArgs()
@@ -314,7 +314,7 @@ Public Class MainForm2
 
             Dim clist As New List(Of String)
             clist.Add("Thumbs.db")
-            Dim status = CopyDirToDir(updatefolder, MainAppstartPath, "COMMIT", clist)
+            CopyDirToDir(updatefolder, MainAppstartPath, "COMMIT", clist)
             Return True
         Catch ex As Exception
             Return False
@@ -388,9 +388,6 @@ Public Class MainForm2
             If Not dirs Is Nothing Then
                 Dim dircount As Integer = 0
                 For Each diTemp As DirectoryInfo In dirs
-                    Dim Backupdirname = diTemp.FullName.Split("\").Last
-                    Dim ddbackupfolderpath = backupfolderpath & "\" & Backupdirname
-
                     If dircount >= BackupSetsToKeep Then
                         UpdateProgress(-1, -1, "", "", "CLEAR Set: Delete Diectory: " & diTemp.FullName)
                         My.Computer.FileSystem.DeleteDirectory(diTemp.FullName, FileIO.DeleteDirectoryOption.DeleteAllContents)
