@@ -198,18 +198,16 @@ Public Class MainForm2
                 Dim TitleNode As String = NodeList(i).ChildNodes.Item(0).InnerText.Trim
             Next
             Dim DLWebClient As New WebClient()
-            Dim InfoWebClient As New WebClient()
 
 
-            'Webclient To Get Update Information such as the Version Number of the file and any UnInstall Strings or Product Codes.
             UpdateProgress(-1, -1, "", "", "Downloading Updates....")
             Dim DownloadURI As New Uri(UpdateAppURL)
             Dim downloadPath = Application.StartupPath & "\package.zip"
 
             'Download the Update
-            AddHandler InfoWebClient.DownloadProgressChanged, AddressOf OnDownloadProgressChanged
-            AddHandler InfoWebClient.DownloadFileCompleted, AddressOf OnDownloadComplete
-            InfoWebClient.DownloadFileAsync(DownloadURI, downloadPath)
+            AddHandler DLWebClient.DownloadProgressChanged, AddressOf OnDownloadProgressChanged
+            AddHandler DLWebClient.DownloadFileCompleted, AddressOf OnDownloadComplete
+            DLWebClient.DownloadFileAsync(DownloadURI, downloadPath)
         Catch ex As Exception
             UpdateError = True
             MsgBox("There was a problem runing the Auto Update." & vbCr & "Please Contact [contact info]" & vbCr & ex.Message, MsgBoxStyle.Critical)
