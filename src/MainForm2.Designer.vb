@@ -36,13 +36,13 @@ Partial Class MainForm2
         Me.lbldescription = New System.Windows.Forms.Label()
         Me.dgvDetails = New Telerik.WinControls.UI.RadGridView()
         Me.btnDetails = New Telerik.WinControls.UI.RadButton()
-        Me.btnCancel2 = New Telerik.WinControls.UI.RadButton()
+        Me.btnCancel = New Telerik.WinControls.UI.RadButton()
         Me.cbOpenApp = New Telerik.WinControls.UI.RadCheckBox()
         Me.pbProgress2 = New Telerik.WinControls.UI.RadProgressBar()
         Me.pbProgress = New Telerik.WinControls.UI.RadProgressBar()
         Me.btnCheckForUpdates = New Telerik.WinControls.UI.RadButton()
         Me.btnCreateUpdateXMLFile = New Telerik.WinControls.UI.RadButton()
-        Me.btnCancel = New Telerik.WinControls.UI.RadButton()
+        Me.btnTestScreen = New Telerik.WinControls.UI.RadButton()
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
         Me.SendCommandRadButton = New Telerik.WinControls.UI.RadButton()
         Me.Panel1 = New System.Windows.Forms.Panel()
@@ -53,13 +53,13 @@ Partial Class MainForm2
         CType(Me.dgvDetails, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.dgvDetails.MasterTemplate, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.btnDetails, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.btnCancel2, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.btnCancel, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.cbOpenApp, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.pbProgress2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.pbProgress, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.btnCheckForUpdates, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.btnCreateUpdateXMLFile, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.btnCancel, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.btnTestScreen, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TableLayoutPanel1.SuspendLayout()
         CType(Me.SendCommandRadButton, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel1.SuspendLayout()
@@ -216,15 +216,15 @@ Partial Class MainForm2
         Me.btnDetails.TabIndex = 36
         Me.btnDetails.Text = "Details"
         '
-        'btnCancel2
+        'btnCancel
         '
-        Me.btnCancel2.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.btnCancel2.Image = CType(resources.GetObject("btnCancel2.Image"), System.Drawing.Image)
-        Me.btnCancel2.Location = New System.Drawing.Point(620, 188)
-        Me.btnCancel2.Name = "btnCancel2"
-        Me.btnCancel2.Size = New System.Drawing.Size(112, 47)
-        Me.btnCancel2.TabIndex = 37
-        Me.btnCancel2.Text = "Cancel"
+        Me.btnCancel.Font = New System.Drawing.Font("Segoe UI", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btnCancel.Image = CType(resources.GetObject("btnCancel.Image"), System.Drawing.Image)
+        Me.btnCancel.Location = New System.Drawing.Point(620, 188)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(112, 47)
+        Me.btnCancel.TabIndex = 37
+        Me.btnCancel.Text = "Cancel"
         '
         'cbOpenApp
         '
@@ -271,13 +271,13 @@ Partial Class MainForm2
         Me.btnCreateUpdateXMLFile.TabIndex = 45
         Me.btnCreateUpdateXMLFile.Text = "Create Xml"
         '
-        'btnCancel
+        'btnTestScreen
         '
-        Me.btnCancel.Location = New System.Drawing.Point(620, 461)
-        Me.btnCancel.Name = "btnCancel"
-        Me.btnCancel.Size = New System.Drawing.Size(111, 20)
-        Me.btnCancel.TabIndex = 46
-        Me.btnCancel.Text = "Test screen"
+        Me.btnTestScreen.Location = New System.Drawing.Point(620, 461)
+        Me.btnTestScreen.Name = "btnTestScreen"
+        Me.btnTestScreen.Size = New System.Drawing.Size(111, 20)
+        Me.btnTestScreen.TabIndex = 46
+        Me.btnTestScreen.Text = "Test screen"
         '
         'TableLayoutPanel1
         '
@@ -293,9 +293,9 @@ Partial Class MainForm2
         Me.TableLayoutPanel1.Controls.Add(Me.pbProgress2, 1, 3)
         Me.TableLayoutPanel1.Controls.Add(Me.cbOpenApp, 1, 4)
         Me.TableLayoutPanel1.Controls.Add(Me.dgvDetails, 0, 5)
-        Me.TableLayoutPanel1.Controls.Add(Me.btnCancel, 3, 6)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnTestScreen, 3, 6)
         Me.TableLayoutPanel1.Controls.Add(Me.btnCreateUpdateXMLFile, 2, 6)
-        Me.TableLayoutPanel1.Controls.Add(Me.btnCancel2, 3, 4)
+        Me.TableLayoutPanel1.Controls.Add(Me.btnCancel, 3, 4)
         Me.TableLayoutPanel1.Controls.Add(Me.btnDetails, 2, 4)
         Me.TableLayoutPanel1.Controls.Add(Me.btnCheckForUpdates, 1, 6)
         Me.TableLayoutPanel1.Controls.Add(Me.Panel1, 1, 1)
@@ -391,13 +391,13 @@ Partial Class MainForm2
         CType(Me.dgvDetails.MasterTemplate, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.dgvDetails, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.btnDetails, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.btnCancel2, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.btnCancel, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.cbOpenApp, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.pbProgress2, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.pbProgress, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.btnCheckForUpdates, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.btnCreateUpdateXMLFile, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.btnCancel, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.btnTestScreen, System.ComponentModel.ISupportInitialize).EndInit()
         Me.TableLayoutPanel1.ResumeLayout(False)
         Me.TableLayoutPanel1.PerformLayout()
         CType(Me.SendCommandRadButton, System.ComponentModel.ISupportInitialize).EndInit()
@@ -420,13 +420,13 @@ Partial Class MainForm2
     Friend WithEvents lbldescription As System.Windows.Forms.Label
     Friend WithEvents dgvDetails As Telerik.WinControls.UI.RadGridView
     Friend WithEvents btnDetails As Telerik.WinControls.UI.RadButton
-    Friend WithEvents btnCancel2 As Telerik.WinControls.UI.RadButton
+    Friend WithEvents btnCancel As Telerik.WinControls.UI.RadButton
     Friend WithEvents cbOpenApp As Telerik.WinControls.UI.RadCheckBox
     Friend WithEvents pbProgress2 As Telerik.WinControls.UI.RadProgressBar
     Friend WithEvents pbProgress As Telerik.WinControls.UI.RadProgressBar
     Friend WithEvents btnCheckForUpdates As Telerik.WinControls.UI.RadButton
     Friend WithEvents btnCreateUpdateXMLFile As Telerik.WinControls.UI.RadButton
-    Friend WithEvents btnCancel As Telerik.WinControls.UI.RadButton
+    Friend WithEvents btnTestScreen As Telerik.WinControls.UI.RadButton
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Panel2 As System.Windows.Forms.Panel

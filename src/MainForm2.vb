@@ -92,7 +92,7 @@ Public Class MainForm2
                 Case 1
 
                 Case 0
-                    btnCancel.Visible = False
+                    btnTestScreen.Visible = False
                     btnCreateUpdateXMLFile.Visible = False
                     btnCheckForUpdates.Visible = False
                     cbOpenApp.Checked = restartProgram
@@ -158,7 +158,7 @@ Public Class MainForm2
     End Sub
 
 
-    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
+    Private Sub btnTestScreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTestScreen.Click
         Test.Show()
     End Sub
 
@@ -466,7 +466,7 @@ Public Class MainForm2
         End If
     End Sub
 
-    Private Sub btnCancel2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel2.Click
+    Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()
     End Sub
 
