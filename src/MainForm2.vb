@@ -54,11 +54,11 @@ Public Class MainForm2
             Dim command = CStr(commandraw).Trim.Split("|").ToList
             Try
                 If (command.Count > 0) And (Not String.IsNullOrEmpty(command(0))) Then ' if command is not nothing
-                    Dim MainEXEPathStuff = command(0) ' get path to applciation being updated
-                    Dim MainEXEPathStuff2 = MainEXEPathStuff.Split("\"c, "/"c).ToList
-                    MainEXE = MainEXEPathStuff2.Last
-                    MainEXEPathStuff2.RemoveAt(MainEXEPathStuff2.Count - 1)
-                    MainAppstartPath = Join(MainEXEPathStuff2.ToArray, "\") ' get path to mainexe and set to MainAppstartPath
+                    Dim MainEXEPath = command(0) ' get path to applciation being updated
+                    Dim MainEXEPathParts = MainEXEPath.Split("\"c, "/"c).ToList
+                    MainEXE = MainEXEPathParts.Last
+                    MainEXEPathParts.RemoveAt(MainEXEPathParts.Count - 1)
+                    MainAppstartPath = Join(MainEXEPathParts.ToArray, "\") ' get path to mainexe and set to MainAppstartPath
                     RemotePath = command(1) ' get update url and set to RemotePath
                     CurrentVersion = command(2) ' get current version
                     Dim NewVersion = command(3) ' get new version
@@ -68,9 +68,9 @@ Public Class MainForm2
                     ' if no command set to default directory under current folder 
                     If RunMode = "FromDir" Then
                         ' get last directory
-                        Dim appstarthunk = Application.StartupPath.Split("\"c, "/"c).ToList
-                        appstarthunk.RemoveAt(appstarthunk.Count - 1)
-                        MainAppstartPath = String.Join("\", appstarthunk.ToArray) ' get path to mainexe and set to MainAppstartPath
+                        Dim appstartparts = Application.StartupPath.Split("\"c, "/"c).ToList
+                        appstartparts.RemoveAt(appstartparts.Count - 1)
+                        MainAppstartPath = String.Join("\", appstartparts.ToArray) ' get path to mainexe and set to MainAppstartPath
                     End If
                 End If
             Catch ex As Exception
